@@ -27,7 +27,12 @@ Public Class frmCreateUserLogin
     End Sub
 
     Private Sub btnConnect_Click(sender As Object, e As EventArgs) Handles btnConnect.Click
-        If (YMCom.Connect(txtIp.Text, CInt(txtPort.Text))) Then
+        Dim port As Integer
+        If Not Integer.TryParse(txtPort.Text, port) Then
+            MessageBox.Show("Invalid port: " & txtPort.Text)
+            Exit Sub
+        End If
+        If (YMCom.Connect(txtIp.Text, port)) Then
 
 
             btnConnect.Enabled = False

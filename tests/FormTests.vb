@@ -86,12 +86,15 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub ConnectWhereNoDeviceListensChangesNothing()
+    Public Sub ConnectWhereNoDeviceListensOrToABadPortChangesNothing()
         Dim free As New TcpListener(IPAddress.Loopback, 0)
         free.Start()
         Dim port = CType(free.LocalEndpoint, IPEndPoint).Port
         free.Stop()
         Connect(port)
+        Connect(70000)
+        Find("txtPort").Text = ""
+        Assert.NotNull(ClickAnswering("btnConnect", Sub(dialog) dialog.Close()))
         Assert.Equal("Socket Closed", Find("lblSockStat").Text)
         Assert.True(Find("btnConnect").Enabled)
     End Sub

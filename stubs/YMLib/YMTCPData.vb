@@ -24,7 +24,7 @@ Public Class YMTCPData
         Dim own As New TcpClient()
         Try
             own.Connect(ip, port)
-        Catch ex As SocketException
+        Catch ex As Exception When TypeOf ex Is SocketException OrElse TypeOf ex Is ArgumentOutOfRangeException
             own.Close()
             Return False
         End Try

@@ -1,4 +1,3 @@
-Imports System.Security.Cryptography
 Imports YMLib
 Public Class frmCreateUserLogin
 
